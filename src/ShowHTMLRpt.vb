@@ -1,0 +1,2 @@
+Public Class ShowHTMLRpt
+End Class
