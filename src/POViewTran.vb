@@ -182,6 +182,22 @@ Public Class POViewTran
         Next
     End Sub
 
+    Private Sub vochtypeAll_Click(sender As Object, e As EventArgs) Handles vochtypeAll.Click
+        vochtypelist.ClearSelected()
+        Dim i As Integer
+        For i = 0 To vochtypelist.Items.Count - 1
+            vochtypelist.SetItemCheckState(i, CheckState.Checked)
+        Next
+    End Sub
+
+    Private Sub vochtypeNone_Click(sender As Object, e As EventArgs) Handles vochtypeNone.Click
+        vochtypelist.ClearSelected()
+        Dim i As Integer
+        For i = 0 To vochtypelist.Items.Count - 1
+            vochtypelist.SetItemCheckState(i, CheckState.Unchecked)
+        Next
+    End Sub
+
     Private Sub BranDefault_Click(sender As Object, e As EventArgs) Handles BranDefault.Click
         BranchList.ClearSelected()
         Dim i As Integer
@@ -474,6 +490,12 @@ Public Class POViewTran
         If DataGridView1.Rows.Count <= 0 Then
             MsgBox("No Data Exist to Export!")
             Exit Sub
+        End If
+
+        Dim sfd As New SaveFileDialog
+        sfd.Filter = "Excel files (*.xls)|*.xls"
+        If sfd.ShowDialog() = DialogResult.OK Then
+            IO.File.WriteAllText(sfd.FileName, ConvertToHtmlFile())
         End If
     End Sub
 
