@@ -1,7 +1,7 @@
 Public Class POViewTranTests
     <Fact>
     Public Sub LoadSetsTitleRightsSavedDatesAndLists()
-        IO.File.WriteAllText(IO.Path.Combine(IO.Path.GetTempPath(), "poviewtran-tests", "parameters", "datefm.txt"), "2026-02-03")
+        IO.File.WriteAllText(IO.Path.Combine(Folder, "parameters", "datefm.txt"), "2026-02-03")
         Dim f = OpenForm("1110111")
         Dim ver = FileVersionInfo.GetVersionInfo(GetType(POViewTran).Assembly.Location).FileVersion
         Assert.Equal("Purchase Register @ Test Co (tester) Rel. " & ver, f.Text)
@@ -127,7 +127,7 @@ Public Class POViewTranTests
     Public Sub ExportWritesTheReportToTheChosenFile()
         Dim f = OpenForm()
         Assert.Equal("MessageBoxForm", WithDialog(Sub() f.CompanyProfileToolStripMenuItem.PerformClick()).GetType().Name)
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "poviewtran-tests", "register.xls")
+        Dim file = IO.Path.Combine(Folder, "register.xls")
         Show(f)
         WithDialog(Sub() f.CompanyProfileToolStripMenuItem.PerformClick(), Sub(d) d.Controls.OfType(Of ComboBox).First(Function(c) c.Text = "").Text = file)
         Assert.False(IO.File.Exists(file))

@@ -3,7 +3,7 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Module TestDb
-    ReadOnly Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "poviewtran-tests")
+    Friend ReadOnly Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "poviewtran-tests")
 
     Sub New()
         If IO.Directory.Exists(Folder) Then IO.Directory.Delete(Folder, True)
