@@ -203,9 +203,9 @@ Public Class POViewTran
         Dim i As Integer
         For i = 0 To BranchList.Items.Count - 1
             BranchList.SelectedItem = i
-            ' Only the first character of the item text is compared with sBranCode, the same
-            ' one-character rule used when the branch list is built for the query.
-            If Val(Microsoft.VisualBasic.Strings.Left(UCase(BranchList.Items(i).ToString), 1)) = sBranCode Then
+            ' The number at the start of the item text is compared with sBranCode, the same
+            ' rule used when the branch list is built for the query.
+            If Val(BranchList.Items(i).ToString) = sBranCode Then
                 BranchList.SetItemCheckState(i, CheckState.Checked)
             Else
                 BranchList.SetItemCheckState(i, CheckState.Unchecked)
@@ -249,10 +249,9 @@ Public Class POViewTran
         sbranlist = ""
         For Each itmChecked In BranchList.CheckedItems
             If Len(Trim(sbranlist)) <> 0 Then sbranlist &= ","
-            ' Only the first character of each checked item goes into the list, unquoted. For
-            ' example, "1 - Main" and "3 - East" give "1,3". This relies on one-character numeric
-            ' branch codes at the start of each item.
-            sbranlist &= Microsoft.VisualBasic.Strings.Left(UCase(itmChecked.ToString), 1)
+            ' The branch code at the start of each checked item goes into the list, unquoted. For
+            ' example, "1 - Main" and "12 - East" give "1,12".
+            sbranlist &= Val(itmChecked.ToString)
         Next
 
         Dim vochstr As String = ""
@@ -325,6 +324,10 @@ Public Class POViewTran
                 mQuery = mQuery & "and isnull(a.projcode,0)=" & Val(projcode.Text) & " "
             End If
 
+            If Len(Trim(pctrcode.Text)) <> 0 Then
+                mQuery = mQuery & "and a.pctrcode=@p0 "
+            End If
+
             mQuery = mQuery & "order by a.brancode,a.vochdate,a.vochtype,a.vochno,a.corrcode,b.tranno "
         Else
             mQuery = "select a.BranCode,a.VochDate,a.VochType,a.VochNo,a.corrcode as PrtyCode,c.acctdesc as PrtyName,a.RefNo,"
@@ -368,6 +371,10 @@ Public Class POViewTran
                 mQuery = mQuery & "and isnull(a.projcode,0)=" & Val(projcode.Text) & " "
             End If
 
+            If Len(Trim(pctrcode.Text)) <> 0 Then
+                mQuery = mQuery & "and a.pctrcode=@p0 "
+            End If
+
             ' One row per voucher. acctdesc must stay in the group list because it is selected,
             ' and item, location and line columns are absent in this mode.
             mQuery = mQuery & "group by a.brancode,a.vochtype,a.vochno,a.vochdate,a.refno,a.corrcode,c.acctdesc "
@@ -375,7 +382,7 @@ Public Class POViewTran
         End If
 
         dtTable = New DataTable("RptTable")
-        dtTable = getdataseq(dsnCompType, dsnCompStr, mQuery)
+        dtTable = getdataseq(dsnCompType, dsnCompStr, mQuery, Trim(pctrcode.Text))
 
         On Error Resume Next
         ' Errors are ignored here because clearing rows of a grid still bound from an earlier run
@@ -399,10 +406,9 @@ Public Class POViewTran
         Cursor = Cursors.Default
         On Error Resume Next
         ' Both totals come from the grid's table, and the amount box shows the sum of NetAmnt, not
-        ' Amount. With no rows the sum is DBNull and the assignment fails and is skipped, so the
-        ' box keeps whatever it showed before.
-        tqty.Text = dtTable.Compute("sum(qty)", "")
-        tamount.Text = dtTable.Compute("sum(netamnt)", "")
+        ' Amount. With no rows the sum is DBNull, which clears the boxes.
+        tqty.Text = dtTable.Compute("sum(qty)", "").ToString
+        tamount.Text = dtTable.Compute("sum(netamnt)", "").ToString
         On Error GoTo 0
 
         ' Print is enabled only when the last query returned rows.
@@ -600,7 +606,7 @@ Public Class POViewTran
                         ElseIf Len(Trim(DataGridView1.Rows(idx).Cells(icol).Value)) <= 0 Then
                             sb.Append("&nbsp")
                         Else
-                            sb.Append(DataGridView1.Rows(idx).Cells(icol).Value)
+                            sb.Append(Net.WebUtility.HtmlEncode(DataGridView1.Rows(idx).Cells(icol).Value.ToString))
                         End If
                         sb.Append("</td>")
                     End If
@@ -609,31 +615,22 @@ Public Class POViewTran
             sb.Append("</tr>")
         Next
         sb.Append("<tr align='center' valign='top'>")
-        ' The totals row always has ten cells whatever the grid shows: the label sits in the
-        ' seventh, quantity in the ninth and net amount in the tenth.
-        sb.Append("<td align='right' valign='top' style='border: solid 1px blue;'>")
-        sb.Append("</td>")
-        sb.Append("<td align='left' valign='top' style='border: solid 1px blue;'>")
-        sb.Append("</td>")
-        sb.Append("<td align='left' valign='top' style='border: solid 1px blue;'>")
-        sb.Append("</td>")
-        sb.Append("<td align='left' valign='top' style='border: solid 1px blue;'>")
-        sb.Append("</td>")
-        sb.Append("<td align='left' valign='top' style='border: solid 1px blue;'>")
-        sb.Append("</td>")
-        sb.Append("<td align='left' valign='top' style='border: solid 1px blue;'>")
-        sb.Append("</td>")
-        sb.Append("<td align='left' valign='top' style='border: solid 1px blue;'>")
-        sb.Append("Total : ")
-        sb.Append("</td>")
-        sb.Append("<td align='left' valign='top' style='border: solid 1px blue;'>")
-        sb.Append("</td>")
-        sb.Append("<td align='center' valign='top' style='border: solid 1px black;'>")
-        sb.Append(tqty.Text)
-        sb.Append("</td>")
-        sb.Append("<td align='right' valign='top' style='border: solid 1px black;'>")
-        sb.Append(tamount.Text)
-        sb.Append("</td>")
+        ' The totals row has a cell under each visible column: the label under RefNo, quantity
+        ' under Qty and net amount under NetAmnt.
+        For icol As Integer = 0 To DataGridView1.Columns.Count - 1
+            If DataGridView1.Columns(icol).Visible Then
+                sb.Append("<td align='right' valign='top' style='border: solid 1px black;'>")
+                Select Case DataGridView1.Columns(icol).Name.ToUpper
+                    Case "REFNO"
+                        sb.Append("Total : ")
+                    Case "QTY"
+                        sb.Append(tqty.Text)
+                    Case "NETAMNT"
+                        sb.Append(tamount.Text)
+                End Select
+                sb.Append("</td>")
+            End If
+        Next
         sb.Append("</tr>")
         sb.Append("</table>")
         sb.Append("</p>")

@@ -60,6 +60,9 @@ Public Class POViewTranTests
         f.refno.Text = ""
         f.projcode.Text = "7"
         Assert.Equal("1", Show(f))
+        f.projcode.Text = ""
+        f.pctrcode.Text = "P2"
+        Assert.Equal("2", Show(f))
         f.projcode.Text = "8"
         Assert.Equal("", Show(f))
         Assert.False(f.cmdPrnt.Enabled)

@@ -13,19 +13,19 @@ Module TestDb
             conn.Open()
             Using cmd = conn.CreateCommand()
                 cmd.CommandText = IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "schema.sql")) &
-                    "insert into glbran values (1,'Main'),(2,'East');
-                    insert into glaccts values (1,'S001','Acme Supplies'),(1,'S003','North Mills'),(2,'S002','East Traders');
+                    "insert into glbran values (1,'Main'),(12,'East');
+                    insert into glaccts values (1,'S001','Acme Supplies'),(1,'S003','North Mills'),(12,'S002','East Traders');
                     insert into icitems values ('I001','Bolts','BOX'),('I002','Nuts','BOX');
-                    insert into icloca values (1,'L1','Main Store'),(2,'L1','East Store');
-                    insert into glmast values (1,'PUR',1,'2026-03-02 00:00:00','S001','INV-100',7,0),
-                      (1,'PRT',2,'2026-03-05 00:00:00','S001','RET-1',null,null),
-                      (2,'PUR',3,'2026-03-06 00:00:00','S002','INV-200',null,0),
-                      (1,'PUR',4,'2026-03-07 00:00:00','S001','INV-300',null,1),
-                      (1,'POR',5,'2026-04-10 00:00:00','S003','PO-9',null,0);
+                    insert into icloca values (1,'L1','Main Store'),(12,'L1','East Store');
+                    insert into glmast values (1,'PUR',1,'2026-03-02 00:00:00','S001','INV-100',7,0,'P1'),
+                      (1,'PRT',2,'2026-03-05 00:00:00','S001','RET-1',null,null,'P2'),
+                      (12,'PUR',3,'2026-03-06 00:00:00','S002','INV-200',null,0,null),
+                      (1,'PUR',4,'2026-03-07 00:00:00','S001','INV-300',null,1,null),
+                      (1,'POR',5,'2026-04-10 00:00:00','S003','PO-9',null,0,null);
                     insert into ictran values (1,'PUR',1,1,'L1','I001',10,5,50,0,0,10,5,55,1),
                       (1,'PUR',1,2,'L1','I002',4,2.5,10,0,0,0,0,10,1),
                       (1,'PRT',2,1,'L1','I001',2,5,10,0,0,0,0,10,-1),
-                      (2,'PUR',3,1,'L1','I002',1,100,100,0,0,0,0,100,1),
+                      (12,'PUR',3,1,'L1','I002',1,100,100,0,0,0,0,100,1),
                       (1,'PUR',4,1,'L1','I001',99,1,99,0,0,0,0,99,1),
                       (1,'POR',5,1,'L1','I001',3,10,30,0,0,0,0,30,1);"
                 cmd.ExecuteNonQuery()
