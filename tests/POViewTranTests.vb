@@ -63,6 +63,7 @@ Public Class POViewTranTests
         f.projcode.Text = ""
         f.pctrcode.Text = "P2"
         Assert.Equal("2", Show(f))
+        f.pctrcode.Text = ""
         f.projcode.Text = "8"
         Assert.Equal("", Show(f))
         Assert.False(f.cmdPrnt.Enabled)
