@@ -130,12 +130,12 @@ Public Class POViewTranTests
     <Fact>
     Public Sub ExportWritesTheReportToTheChosenFile()
         Dim f = OpenForm()
-        Assert.Equal("MessageBoxForm", WithDialog(Sub() f.CompanyProfileToolStripMenuItem.PerformClick()).GetType().Name)
+        Assert.Equal("MessageBoxForm", WithDialog(Sub() f.ExportToExcelToolStripMenuItem.PerformClick()).GetType().Name)
         Dim file = IO.Path.Combine(Folder, "register.xls")
         Show(f)
-        WithDialog(Sub() f.CompanyProfileToolStripMenuItem.PerformClick(), Sub(d) d.Controls.OfType(Of ComboBox).First(Function(c) c.Text = "").Text = file)
+        WithDialog(Sub() f.ExportToExcelToolStripMenuItem.PerformClick(), Sub(d) d.Controls.OfType(Of ComboBox).First(Function(c) c.Text = "").Text = file)
         Assert.False(IO.File.Exists(file))
-        WithDialog(Sub() f.CompanyProfileToolStripMenuItem.PerformClick(),
+        WithDialog(Sub() f.ExportToExcelToolStripMenuItem.PerformClick(),
                    Sub(d)
                        d.Controls.OfType(Of ComboBox).First(Function(c) c.Text = "").Text = file
                        d.Controls.OfType(Of Button).First(Function(b) b.Text = "Save").PerformClick()
