@@ -44,7 +44,7 @@ Public Class POViewTran
     End Function
 
 
-    Private Sub GLTranlist_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub POViewTran_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim ReleaseDate As String = ""
         Dim Reldate As Object
         Dim fullName As String
@@ -123,38 +123,38 @@ Public Class POViewTran
         h_projcode.Visible = True
     End Sub
 
-    Private Sub h_itemcdfm_Click(sender As Object, e As EventArgs) Handles h_itemcode.Click
+    Private Sub h_itemcode_Click(sender As Object, e As EventArgs) Handles h_itemcode.Click
         itemcode.Text = HelpShow("itemcode", Me.Name, itemcode.Text, "itemcode", sBranCode, "")
         itemcode.Focus()
     End Sub
 
-    Private Sub itemcdfm_KeyDown(sender As Object, e As KeyEventArgs) Handles itemcode.KeyDown
+    Private Sub itemcode_KeyDown(sender As Object, e As KeyEventArgs) Handles itemcode.KeyDown
         If e.KeyCode = Keys.F2 Then
             itemcode.Text = HelpShow("itemcode", Me.Name, itemcode.Text, "itemcode", sBranCode, "")
             itemcode.Focus()
         End If
     End Sub
 
-    Private Sub h_acctcdfm_Click(sender As Object, e As EventArgs) Handles h_corrcode.Click
+    Private Sub h_corrcode_Click(sender As Object, e As EventArgs) Handles h_corrcode.Click
         ' Print stays disabled until Show runs again and returns rows.
         cmdPrnt.Enabled = False
         corrcode.Text = HelpShow("acctcode", Me.Name, corrcode.Text, "acctcode", sBranCode, "")
         corrcode.Focus()
     End Sub
 
-    Private Sub acctcdfm_KeyDown(sender As Object, e As KeyEventArgs) Handles corrcode.KeyDown
+    Private Sub corrcode_KeyDown(sender As Object, e As KeyEventArgs) Handles corrcode.KeyDown
         If e.KeyCode = Keys.F2 Then
             corrcode.Text = HelpShow("acctcode", Me.Name, corrcode.Text, "acctcode", sBranCode, "")
             corrcode.Focus()
         End If
     End Sub
 
-    Private Sub h_brandcdfm_Click(sender As Object, e As EventArgs) Handles h_brandcode.Click
+    Private Sub h_brandcode_Click(sender As Object, e As EventArgs) Handles h_brandcode.Click
         brandcode.Text = HelpShow("itembrand", Me.Name, brandcode.Text, "brandcode", sBranCode, "")
         brandcode.Focus()
     End Sub
 
-    Private Sub brandcdfm_KeyDown(sender As Object, e As KeyEventArgs) Handles brandcode.KeyDown
+    Private Sub brandcode_KeyDown(sender As Object, e As KeyEventArgs) Handles brandcode.KeyDown
         If e.KeyCode = Keys.F2 Then
             brandcode.Text = HelpShow("itembrand", Me.Name, brandcode.Text, "brandcode", sBranCode, "")
             brandcode.Focus()
@@ -458,7 +458,7 @@ Public Class POViewTran
         End If
     End Sub
 
-    Private Sub GLTranlist_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+    Private Sub POViewTran_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
         Cursor = Cursors.Default
     End Sub
 
