@@ -24,7 +24,7 @@ Public Class POViewTran
             Case Keys.Enter
                 ' This compares the exact runtime type name, so controls derived from TextBox,
                 ' ComboBox or DateTimePicker fall through to default handling.
-                Dim st = Me.ActiveControl.GetType().Name.Trim().ToString().ToUpper()
+                Dim st = Me.ActiveControl.GetType().Name.ToUpper()
                 If st = "TextBox".ToUpper() Then
                     SendKeys.Send("{tab}")
                     ' Returning True consumes Enter, so it moves focus like Tab instead of
@@ -90,15 +90,13 @@ Public Class POViewTran
         dateto.Value = mdateto
 
         Dim ibrow As Integer
-        Dim dt As DataTable
         BranchList.Enabled = True
         BranchList.Items.Clear()
-        dt = dtbranches
         ' Items are added in dtbranches row order, so ibrow is also the item's index in
         ' BranchList.
-        For ibrow = 0 To dt.Rows.Count - 1
-            BranchList.Items.Add(dt.Rows(ibrow)("brancode") & " - " & dt.Rows(ibrow)("brandesc"))
-            If dt.Rows(ibrow)("brancode") = sBranCode Then
+        For ibrow = 0 To dtbranches.Rows.Count - 1
+            BranchList.Items.Add(dtbranches.Rows(ibrow)("brancode") & " - " & dtbranches.Rows(ibrow)("brandesc"))
+            If dtbranches.Rows(ibrow)("brancode") = sBranCode Then
                 BranchList.SetItemCheckState(ibrow, CheckState.Checked)
             End If
         Next
@@ -230,7 +228,6 @@ Public Class POViewTran
         ' a from-date 10 days ago gives 11, which exceeds a limit of 10. The range is then reset
         ' to start limit days back and run 30 days, and no query runs.
         If sReportLimitDays <> 0 Then
-            i = 0
             i = DateDiff(DateInterval.Day, mdatefm, Now)
             i += 1
             If i > sReportLimitDays Then
@@ -381,7 +378,6 @@ Public Class POViewTran
             mQuery = mQuery & "order by a.brancode,a.vochdate,a.vochtype,a.vochno,a.corrcode "
         End If
 
-        dtTable = New DataTable("RptTable")
         dtTable = getdataseq(dsnCompType, dsnCompStr, mQuery, Trim(pctrcode.Text))
 
         On Error Resume Next
@@ -446,7 +442,6 @@ Public Class POViewTran
         ' Both 1 and 2 show the same HTML in a modal dialog; any other value does nothing.
         If destout = 1 Or destout = 2 Then
             Cursor = Cursors.Default
-            html = ""
             html = ConvertToHtmlFile()
 
             Cursor = Cursors.Default
@@ -525,7 +520,6 @@ Public Class POViewTran
     End Sub
 
     Private Function ConvertToHtmlFile() As String
-        Dim htmlfile As String = ""
         Dim sb As New System.Text.StringBuilder
 
         sb.Append("<html xmlns='http://www.w3.org/1999/xhtml'>")
@@ -636,8 +630,7 @@ Public Class POViewTran
         sb.Append("</p>")
         sb.Append("</body>")
         sb.Append("</html>")
-        htmlfile = sb.ToString
-        Return htmlfile
+        Return sb.ToString
     End Function
 
     Private Sub PanelAcct_Paint(sender As Object, e As PaintEventArgs) Handles PanelAcct.Paint
